@@ -27,6 +27,28 @@ partial Public Class frmMain
 
 #End Region
 
+    ' The folder of the favorite images, always ending in a path separator.
+    Public FavoriteImagesLocation As String
+    Const OptionsKey As String = "SOFTWARE\\Valbefen\\FirePaint1.0\\Options"
+
+    Private Sub StartUp()
+        ReadOptions()
+        For Each Family As FontFamily In FontFamily.Families
+            Me.ComboBox1.Items.Add(Family.Name)
+        Next
+        Me.ComboBox1.Text = Me.Font.Name
+    End Sub
+
+    ' Reads the options that Button11 saves; the key is created here, so frmPaint_Closing finds it.
+    Private Sub ReadOptions()
+        Dim regapp As RegistryKey = Registry.CurrentUser.CreateSubKey(OptionsKey)
+        FavoriteImagesLocation = regapp.GetValue("FavoriteImagesLocation", IO.Path.Combine(Application.StartupPath, "Favorites"))
+        If Not FavoriteImagesLocation.EndsWith(IO.Path.DirectorySeparatorChar) Then FavoriteImagesLocation &= IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(FavoriteImagesLocation)
+        Me.CheckBox5.Checked = CBool(regapp.GetValue("NoSaveAlert", False))
+        regapp.Close()
+    End Sub
+
     Private Sub MenuItem59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem59.Click
         Me.MenuItem3.PerformClick()
         Me.AxWebBrowser1.Show()

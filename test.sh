@@ -1,0 +1,16 @@
+#!/usr/bin/env bash
+# Installs what FirePaint 2005 needs (Debian), builds it and runs its tests under Xvfb.
+set -e
+cd "$(dirname "$0")"
+if ! command -v mono Xvfb cupsd >/dev/null || [ ! -e /usr/lib/cups/backend/cups-pdf ]; then
+  apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil \
+    fonts-dejavu-core xvfb cups printer-driver-cups-pdf >/dev/null
+fi
+# Internet Explorer's stand-in, where OpenIEandNavigate starts it under Mono.
+install -D -m 755 stubs/IExplore.exe "/Program Files/Internet Explorer/IExplore.exe"
+pgrep -x cupsd >/dev/null || cupsd
+lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
+lpadmin -d PDF
+. ./display.sh
+dotnet test tests
