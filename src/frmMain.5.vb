@@ -49,6 +49,165 @@ partial Public Class frmMain
         regapp.Close()
     End Sub
 
+    ' The open picture, or Nothing: there is one picture at a time.
+    Friend Function ActivePicture() As frmPaint
+        If Me.MdiChildren.Length = 0 Then Return Nothing
+        Return Me.MdiChildren(0)
+    End Function
+
+    ' Closes the open picture (its Closing prompt runs) and shows a new, empty one named FileName
+    ' ("Untitled" with no folder for a picture that has no file yet).
+    Private Function NewPicture(ByVal FileName As String) As frmPaint
+        If Not ActivePicture() Is Nothing Then ActivePicture().Close()
+        SetFileName(FileName)
+        bmpUndo = Nothing
+        Dim frm As New frmPaint
+        ShowDockedForm(Me, frm)
+        frm.picMain.ContextMenu = Me.ContextMenu3
+        Return frm
+    End Function
+
+    Private Sub SetFileName(ByVal FileName As String)
+        Me.Label3.Tag = ""
+        If IO.Path.IsPathRooted(FileName) Then Me.Label3.Tag = IO.Path.GetDirectoryName(FileName) & IO.Path.DirectorySeparatorChar
+        Me.Label3.Text = IO.Path.GetFileName(FileName)
+    End Sub
+
+    Friend Sub OpenFile(ByVal FileName As String)
+        Dim frm As frmPaint = NewPicture(FileName)
+        ShowTool(Me.Panel3)
+        frm.LoadImageFromFile(FileName)
+        If frm.picMain.Image Is Nothing Then frm.Close()
+    End Sub
+
+    Private Sub OpenBitmap(ByVal Picture As Bitmap)
+        NewPicture("Untitled").LoadImageFromClip(Picture)
+    End Sub
+
+    ' The clipboard's picture: Mono carries no Bitmap there, so Copy also puts it as a PNG stream.
+    Private Function ClipboardImage() As Bitmap
+        Try
+            Dim img As Image = Clipboard.GetImage()
+            If img Is Nothing Then img = Image.FromStream(Clipboard.GetData("PNG"))
+            Return New Bitmap(img)
+        Catch
+            Return Nothing
+        End Try
+    End Function
+
+    Friend Sub SaveTo(ByVal FileName As String)
+        Dim Format As ImageFormat = ImageFormat.Png
+        Select Case IO.Path.GetExtension(FileName).ToLower()
+            Case ".jpg", ".jpeg", ".jpe", ".jfif" : Format = ImageFormat.Jpeg
+            Case ".bmp", ".dib" : Format = ImageFormat.Bmp
+            Case ".gif" : Format = ImageFormat.Gif
+            Case ".tif", ".tiff" : Format = ImageFormat.Tiff
+        End Select
+        ActivePicture().picMain.Image.Save(FileName, Format)
+        Me.Label30.Visible = False
+    End Sub
+
+    Friend Sub SaveAs(ByVal FileName As String)
+        SaveTo(FileName)
+        SetFileName(FileName)
+        Me.TextBox13.Text = IO.Path.GetFileNameWithoutExtension(FileName)
+        Me.TextBox11.Text = IO.Path.GetExtension(FileName)
+        Me.TextBox10.Text = Me.Label3.Tag
+    End Sub
+
+    ' Shows the task pane with one tool panel, hiding the other tool panels.
+    Private Sub ShowTool(ByVal Tool As Panel)
+        For Each p As Panel In New Panel() {Me.Panel12, Me.Panel13, Me.Panel10, Me.Panel11, Me.Panel4, Me.Panel9, Me.Panel3}
+            p.Visible = p Is Tool
+        Next
+        Me.Panel1.Visible = True
+        Me.MenuItem75.Checked = True
+    End Sub
+
+    Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
+        ShowTool(Me.Panel12)
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Dim bmp As New Bitmap(CInt(Me.NumericUpDown6.Value), CInt(Me.NumericUpDown7.Value))
+        Graphics.FromImage(bmp).Clear(Color.White)
+        OpenBitmap(bmp)
+    End Sub
+
+    Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
+        If Me.dlgOpen.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then OpenFile(Me.dlgOpen.FileName)
+    End Sub
+
+    Private Sub MenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click
+        Dim bmp As Bitmap = ClipboardImage()
+        If bmp Is Nothing Then
+            MsgBox("The clipboard holds no picture.", MsgBoxStyle.Exclamation, "Alert")
+        Else
+            OpenBitmap(bmp)
+        End If
+    End Sub
+
+    Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
+        If Me.Label3.Tag = "" Then
+            Me.MenuItem20.PerformClick()
+        Else
+            SaveTo(Me.Label3.Tag & Me.Label3.Text)
+        End If
+    End Sub
+
+    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
+        If Me.dlgSave.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then SaveAs(Me.dlgSave.FileName)
+    End Sub
+
+    Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
+        ActivePicture().Close()
+        Me.Label30.Visible = False
+    End Sub
+
+    Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
+        Dim frm As frmPaint = ActivePicture()
+        If frm.PrintDialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then frm.PrintDocument1.Print()
+    End Sub
+
+    Private Sub MenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem25.Click
+        ActivePicture().PrintPreviewDialog1.ShowDialog(Me)
+    End Sub
+
+    Private Sub MenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem28.Click
+        Me.Close()
+    End Sub
+
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        Me.MenuItem19.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
+        Me.MenuItem23.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel6.LinkClicked
+        Me.MenuItem17.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel7.LinkClicked
+        Me.MenuItem16.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel8.LinkClicked
+        Me.MenuItem30.PerformClick()
+    End Sub
+
+    ' Each toolbar button clicks its menu item; separators have none.
+    Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
+        Dim Items() As MenuItem = {Me.MenuItem16, Me.MenuItem17, Me.MenuItem19, Me.MenuItem23, Me.MenuItem25, Nothing, Me.MenuItem33, Me.MenuItem34, Me.MenuItem35, Me.MenuItem80, Nothing, Me.MenuItem43, Me.MenuItem45, Me.MenuItem47, Me.MenuItem48, Me.MenuItem58}
+        Items(Me.ToolBar1.Buttons.IndexOf(e.Button))?.PerformClick()
+    End Sub
+
+    Private Sub ToolBar2_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar2.ButtonClick
+        Dim Items() As MenuItem = {Me.MenuItem37, Me.MenuItem38, Me.MenuItem26, Nothing, Me.MenuItem70, Me.MenuItem76, Me.MenuItem101, Me.MenuItem61}
+        Items(Me.ToolBar2.Buttons.IndexOf(e.Button))?.PerformClick()
+    End Sub
+
     Private Sub MenuItem59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem59.Click
         Me.MenuItem3.PerformClick()
         Me.AxWebBrowser1.Show()
