@@ -208,6 +208,227 @@ partial Public Class frmMain
         Items(Me.ToolBar2.Buttons.IndexOf(e.Button))?.PerformClick()
     End Sub
 
+    ' Every edit keeps the old picture as the one undo step, then shows the new one as changed.
+    Private Sub ApplyEdit(ByVal Picture As Bitmap)
+        bmpUndo = ActivePicture().picMain.Image
+        ShowChanged(Picture)
+    End Sub
+
+    Private Sub ShowChanged(ByVal Picture As Bitmap)
+        ActivePicture().picMain.Image = Picture
+        Me.TextBox8.Text = Picture.Width
+        Me.TextBox9.Text = Picture.Height
+        Me.Label30.Visible = True
+        ActivePicture().FixAllSizes()
+    End Sub
+
+    Private Sub RotateFlipEdit(ByVal How As RotateFlipType)
+        ' A Clone: libgdiplus leaves a flip undone on a copy made with New Bitmap.
+        Dim bmp As Bitmap = ActivePicture().picMain.Image.Clone()
+        bmp.RotateFlip(How)
+        ApplyEdit(bmp)
+    End Sub
+
+    Private Sub MatrixEdit(ByVal Matrix As Single()())
+        Dim src As Image = ActivePicture().picMain.Image
+        Dim bmp As New Bitmap(src.Width, src.Height)
+        Dim attr As New ImageAttributes
+        attr.SetColorMatrix(New ColorMatrix(Matrix))
+        Graphics.FromImage(bmp).DrawImage(src, New Rectangle(0, 0, src.Width, src.Height), 0, 0, src.Width, src.Height, GraphicsUnit.Pixel, attr)
+        ApplyEdit(bmp)
+    End Sub
+
+    ' Each colour channel times Factor, plus Offset (1 is full intensity).
+    Private Function LevelMatrix(ByVal Factor As Single, ByVal Offset As Single) As Single()()
+        Return New Single()() {New Single() {Factor, 0, 0, 0, 0}, New Single() {0, Factor, 0, 0, 0}, New Single() {0, 0, Factor, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {Offset, Offset, Offset, 0, 1}}
+    End Function
+
+    Private Sub MenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem33.Click
+        If bmpUndo Is Nothing Then
+            MsgBox("There is nothing to undo.", MsgBoxStyle.Information, "Undo")
+        Else
+            ShowChanged(bmpUndo)
+            bmpUndo = Nothing
+        End If
+    End Sub
+
+    Private Sub MenuItem34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem34.Click, MenuItem85.Click
+        Dim data As New DataObject
+        Dim png As New IO.MemoryStream
+        ActivePicture().picMain.Image.Save(png, ImageFormat.Png)
+        data.SetImage(ActivePicture().picMain.Image)
+        data.SetData("PNG", False, png)
+        Clipboard.SetDataObject(data, True)
+    End Sub
+
+    Private Sub MenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem35.Click, MenuItem86.Click
+        Dim bmp As Bitmap = ClipboardImage()
+        If bmp Is Nothing Then
+            MsgBox("The clipboard holds no picture.", MsgBoxStyle.Exclamation, "Alert")
+        Else
+            ApplyEdit(bmp)
+        End If
+    End Sub
+
+    Private Sub MenuItem37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem37.Click, Button2.Click
+        Me.Button2.Tag = "Fit"
+        ActivePicture()?.FixAllSizes()
+    End Sub
+
+    Private Sub MenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem38.Click, Button3.Click
+        Me.Button2.Tag = "Auto"
+        ActivePicture()?.FixAllSizes()
+    End Sub
+
+    ' The image files of a folder, in name order.
+    Friend Function ImageFiles(ByVal Folder As String) As List(Of String)
+        Dim Extensions() As String = {".jpg", ".jpeg", ".jpe", ".jfif", ".gif", ".tif", ".tiff", ".png", ".tga", ".bmp", ".dib"}
+        Dim Files As List(Of String) = IO.Directory.GetFiles(Folder).Where(Function(f) Extensions.Contains(IO.Path.GetExtension(f).ToLower())).ToList()
+        Files.Sort(StringComparer.OrdinalIgnoreCase)
+        Return Files
+    End Function
+
+    ' Opens the image file Offset places from the open one in its folder; nothing past the ends.
+    Private Sub OpenNeighbour(ByVal Offset As Integer)
+        If Me.Label3.Tag = "" Then Exit Sub
+        Dim Files As List(Of String) = ImageFiles(Me.Label3.Tag)
+        Dim i As Integer = Files.IndexOf(Me.Label3.Tag & Me.Label3.Text) + Offset
+        If i >= 0 And i < Files.Count Then OpenFile(Files(i))
+    End Sub
+
+    Private Sub MenuItem78_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem78.Click
+        OpenNeighbour(-1)
+    End Sub
+
+    Private Sub MenuItem79_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem79.Click
+        OpenNeighbour(1)
+    End Sub
+
+    Private Sub MenuItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem26.Click, MenuItem89.Click
+        ShowTool(Me.Panel3)
+    End Sub
+
+    Private Sub MenuItem43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem43.Click
+        RotateFlipEdit(RotateFlipType.Rotate90FlipNone)
+    End Sub
+
+    Private Sub MenuItem45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem45.Click
+        RotateFlipEdit(RotateFlipType.Rotate270FlipNone)
+    End Sub
+
+    Private Sub MenuItem46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem46.Click
+        RotateFlipEdit(RotateFlipType.Rotate180FlipNone)
+    End Sub
+
+    Private Sub MenuItem47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem47.Click
+        RotateFlipEdit(RotateFlipType.RotateNoneFlipX)
+    End Sub
+
+    Private Sub MenuItem48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem48.Click
+        RotateFlipEdit(RotateFlipType.RotateNoneFlipY)
+    End Sub
+
+    Private Sub MenuItem50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem50.Click
+        Dim Gray() As Single = {0.299, 0.587, 0.114}
+        MatrixEdit(New Single()() {New Single() {Gray(0), Gray(0), Gray(0), 0, 0}, New Single() {Gray(1), Gray(1), Gray(1), 0, 0}, New Single() {Gray(2), Gray(2), Gray(2), 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {0, 0, 0, 0, 1}})
+    End Sub
+
+    Private Sub MenuItem51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem51.Click
+        MatrixEdit(LevelMatrix(-1, 1))
+    End Sub
+
+    Private Sub MenuItem53_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem53.Click
+        MatrixEdit(New Single()() {New Single() {0.393, 0.349, 0.272, 0, 0}, New Single() {0.769, 0.686, 0.534, 0, 0}, New Single() {0.189, 0.168, 0.131, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {0, 0, 0, 0, 1}})
+    End Sub
+
+    Private Sub MenuItem55_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem55.Click
+        Me.Label31.Text = "Brightness"
+        ShowTool(Me.Panel11)
+    End Sub
+
+    Private Sub MenuItem56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem56.Click
+        Me.Label31.Text = "Contrast"
+        ShowTool(Me.Panel11)
+    End Sub
+
+    ' Brightness adds the amount in colour levels; contrast scales round the middle by amount percent.
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Dim Amount As Single = Me.TrackBar1.Value
+        If Me.Label31.Text = "Contrast" Then
+            MatrixEdit(LevelMatrix((100 + Amount) / 100, -Amount / 200))
+        Else
+            MatrixEdit(LevelMatrix(1, Amount / 255))
+        End If
+    End Sub
+
+    Private Sub MenuItem40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem40.Click
+        Me.NumericUpDown1.Value = Max(1, OrigW)
+        Me.NumericUpDown2.Value = Max(1, OrigH)
+        ShowTool(Me.Panel10)
+    End Sub
+
+    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged, CheckBox2.CheckedChanged
+        If Me.CheckBox2.Checked And OrigW > 0 Then Me.NumericUpDown2.Value = Min(Me.NumericUpDown2.Maximum, Max(1, CInt(Me.NumericUpDown1.Value * OrigH / OrigW)))
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        ApplyEdit(New Bitmap(ActivePicture().picMain.Image, CInt(Me.NumericUpDown1.Value), CInt(Me.NumericUpDown2.Value)))
+    End Sub
+
+    Private Sub MenuItem80_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem80.Click, MenuItem87.Click
+        ShowTool(Me.Panel13)
+        ActivePicture().InitBounds()
+        ActivePicture().MakeBounds(True)
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        ApplyEdit(Crop(ActivePicture().picMain.Image, CInt(Me.TextBox2.Text), CInt(Me.TextBox6.Text), CInt(Me.TextBox5.Text), CInt(Me.TextBox7.Text)))
+        Me.Button5.PerformClick()
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        ActivePicture().MakeBounds(False)
+        Me.Panel13.Visible = False
+    End Sub
+
+    Private Sub MenuItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
+        ShowTool(Me.Panel4)
+    End Sub
+
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+        If Me.TextBox4.Text = "" Then
+            MsgBox("Type the text to add.", MsgBoxStyle.Exclamation, "Alert")
+            Exit Sub
+        End If
+        Dim bmp As New Bitmap(ActivePicture().picMain.Image)
+        Graphics.FromImage(bmp).DrawString(Me.TextBox4.Text, New Font(Me.ComboBox1.Text, Me.NumericUpDown3.Value), Brushes.Black, Me.NumericUpDown4.Value, Me.NumericUpDown5.Value)
+        ApplyEdit(bmp)
+    End Sub
+
+    Private Sub LinkLabel4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
+        Me.MenuItem43.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel5.LinkClicked
+        Me.MenuItem45.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel12_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel12.LinkClicked
+        Me.MenuItem80.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel14_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel14.LinkClicked
+        Me.MenuItem40.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel15_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel15.LinkClicked
+        Me.MenuItem55.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel16_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel16.LinkClicked
+        Me.MenuItem41.PerformClick()
+    End Sub
+
     Private Sub MenuItem59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem59.Click
         Me.MenuItem3.PerformClick()
         Me.AxWebBrowser1.Show()
