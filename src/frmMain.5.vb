@@ -37,6 +37,7 @@ partial Public Class frmMain
             Me.ComboBox1.Items.Add(Family.Name)
         Next
         Me.ComboBox1.Text = Me.Font.Name
+        Me.MenuItem71.PerformClick()
     End Sub
 
     ' Reads the options that Button11 saves; the key is created here, so frmPaint_Closing finds it.
@@ -429,6 +430,121 @@ partial Public Class frmMain
         Me.MenuItem41.PerformClick()
     End Sub
 
+    Private Sub MenuItem70_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem70.Click
+        Me.Panel1.Visible = True
+        Me.MenuItem75.Checked = True
+        Me.MenuItem71.PerformClick()
+    End Sub
+
+    Private Sub MenuItem71_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem71.Click, MenuItem68.Click
+        Me.TreeView1.Nodes.Clear()
+        For Each f As String In ImageFiles(FavoriteImagesLocation)
+            Me.TreeView1.Nodes.Add(IO.Path.GetFileName(f)).Tag = f
+        Next
+    End Sub
+
+    Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
+        Me.dlgOpen.InitialDirectory = FavoriteImagesLocation
+        Me.MenuItem17.PerformClick()
+    End Sub
+
+    Private Sub MenuItem73_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem73.Click
+        LinkLabel1_LinkClicked(Me.LinkLabel1, Nothing)
+    End Sub
+
+    Private Sub MenuItem81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem81.Click
+        If Me.Label3.Tag = "" Then
+            MsgBox("Save the picture first.", MsgBoxStyle.Exclamation, "Alert")
+        Else
+            IO.File.Copy(Me.Label3.Tag & Me.Label3.Text, FavoriteImagesLocation & Me.Label3.Text, True)
+            Me.MenuItem71.PerformClick()
+        End If
+    End Sub
+
+    Private Sub MenuItem66_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem66.Click
+        If Not Me.TreeView1.SelectedNode Is Nothing Then OpenFile(Me.TreeView1.SelectedNode.Tag)
+    End Sub
+
+    Private Sub MenuItem67_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem67.Click
+        If Me.TreeView1.SelectedNode Is Nothing Then Exit Sub
+        If MsgBox("Delete " & Me.TreeView1.SelectedNode.Text & " from the favorites?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Question") = MsgBoxResult.Yes Then
+            IO.File.Delete(Me.TreeView1.SelectedNode.Tag)
+            Me.MenuItem71.PerformClick()
+        End If
+    End Sub
+
+    Private Sub MenuItem101_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem101.Click
+        Me.TextBox12.Text = FavoriteImagesLocation
+        ShowTool(Me.Panel9)
+    End Sub
+
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+        If Me.FolderBrowserDialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Me.TextBox12.Text = Me.FolderBrowserDialog1.SelectedPath
+    End Sub
+
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        SetRegKey(OptionsKey, "NoSaveAlert", Me.CheckBox5.Checked)
+        SetRegKeyStr(OptionsKey, "FavoriteImagesLocation", Me.TextBox12.Text)
+        ReadOptions()
+        Me.Panel9.Visible = False
+        Me.MenuItem71.PerformClick()
+    End Sub
+
+    Private Sub MenuItem64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem64.Click
+        Me.MenuItem64.Checked = Not Me.MenuItem64.Checked
+        Me.ToolBar1.Visible = Me.MenuItem64.Checked
+    End Sub
+
+    Private Sub MenuItem65_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem65.Click
+        Me.MenuItem65.Checked = Not Me.MenuItem65.Checked
+        Me.ToolBar2.Visible = Me.MenuItem65.Checked
+    End Sub
+
+    Private Sub MenuItem75_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem75.Click
+        Me.MenuItem75.Checked = Not Me.MenuItem75.Checked
+        Me.Panel1.Visible = Me.MenuItem75.Checked
+    End Sub
+
+    Private Sub MenuItem76_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem76.Click
+        LinkLabel10_LinkClicked(Me.LinkLabel10, Nothing)
+    End Sub
+
+    Private Sub MenuItem72_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem72.Click
+        Me.AxWebBrowser1.Hide()
+    End Sub
+
+    Private Sub Label28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label28.Click
+        Me.MenuItem72.PerformClick()
+    End Sub
+
+    Private Sub MenuItem58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem58.Click
+        OpenIEandNavigate(IO.Path.Combine(Application.StartupPath, "Help", "index.htm"))
+    End Sub
+
+    Private Sub LinkLabel13_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel13.LinkClicked
+        Me.MenuItem31.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel17.Click
+        Me.MenuItem61.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel18_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel18.LinkClicked
+        Me.MenuItem101.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel19_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel19.LinkClicked
+        Me.MenuItem75.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel20_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel20.LinkClicked
+        Me.MenuItem64.PerformClick()
+    End Sub
+
+    Private Sub LinkLabel21_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel21.LinkClicked
+        Me.MenuItem65.PerformClick()
+    End Sub
+
     Private Sub MenuItem59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem59.Click
         Me.MenuItem3.PerformClick()
         Me.AxWebBrowser1.Show()
@@ -458,6 +574,7 @@ partial Public Class frmMain
                 ' concatenation, so it must end with a path separator. The source extension is
                 ' kept, e.g. "sky" plus ".png" gives "sky.png".
                 IO.File.Copy(Me.OpenFileDialog1.FileName, FavoriteImagesLocation & s & IO.Path.GetExtension(Me.OpenFileDialog1.FileName))
+                Me.MenuItem71.PerformClick()
             End If
         End If
     End Sub
