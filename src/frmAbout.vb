@@ -8,7 +8,7 @@ Public Class frmAbout
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        Me.Label2.Text = "Version " & Application.ProductVersion
+        Me.Label2.Text = "Version " & My.Application.Info.Version.ToString()
     End Sub
 
     Friend WithEvents Label1 As System.Windows.Forms.Label
