@@ -14,9 +14,7 @@ Public Class EditTests
     End Sub
 
     <Fact> Public Sub ColorsGiveTheExpectedPixel()
-        Dim bmp As New Bitmap(4, 4)
-        Graphics.FromImage(bmp).Clear(Color.FromArgb(200, 100, 50))
-        Using frm As frmMain = OpenedMain(bmp)
+        Using frm As frmMain = OpenedMain(Filled(Color.FromArgb(200, 100, 50)))
             frm.MenuItem50.PerformClick()
             AssertColor(Color.FromArgb(124, 124, 124), Shown(frm).GetPixel(1, 1), 2)
             frm.MenuItem51.PerformClick()
@@ -27,9 +25,7 @@ Public Class EditTests
     End Sub
 
     <Fact> Public Sub BrightnessLightensAndContrastSpreads()
-        Dim bmp As New Bitmap(4, 4)
-        Graphics.FromImage(bmp).Clear(Color.FromArgb(100, 100, 100))
-        Using frm As frmMain = OpenedMain(bmp)
+        Using frm As frmMain = OpenedMain(Filled(Color.FromArgb(100, 100, 100)))
             frm.MenuItem56.PerformClick()
             frm.TrackBar1.Value = 50
             frm.Button8.PerformClick()

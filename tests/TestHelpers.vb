@@ -23,6 +23,12 @@ Module PictureHelpers
         Return bmp
     End Function
 
+    Function Filled(ByVal Colour As Color) As Bitmap
+        Dim bmp As New Bitmap(4, 4)
+        Graphics.FromImage(bmp).Clear(Colour)
+        Return bmp
+    End Function
+
     ' A new folder for a test's files, ending in a separator.
     Function NewFolder() As String
         Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName()) & IO.Path.DirectorySeparatorChar
