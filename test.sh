@@ -9,8 +9,9 @@ if ! dpkg -s $packages >/dev/null 2>&1; then
 fi
 # Internet Explorer's stand-in, where OpenIEandNavigate starts it under Mono.
 install -D -m 755 stubs/IExplore.exe "/Program Files/Internet Explorer/IExplore.exe"
-pgrep -x cupsd >/dev/null || cupsd
-for i in $(seq 30); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 1; done
+running() { lpstat -r 2>/dev/null | grep -q "is running"; }
+running || cupsd
+for i in $(seq 30); do running && break; sleep 1; done
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
 lpadmin -d PDF
 . ./display.sh
