@@ -85,13 +85,15 @@ partial Public Class frmMain
         NewPicture("Untitled").LoadImageFromClip(Picture)
     End Sub
 
-    ' The clipboard's picture: Mono carries no Bitmap there, so Copy also puts it as a PNG stream.
+    ' The clipboard's picture, or Nothing after saying there is none. Mono carries no Bitmap there,
+    ' so Copy also puts it as a PNG stream.
     Private Function ClipboardImage() As Bitmap
         Try
             Dim img As Image = Clipboard.GetImage()
             If img Is Nothing Then img = Image.FromStream(Clipboard.GetData("PNG"))
             Return New Bitmap(img)
         Catch
+            MsgBox("The clipboard holds no picture.", MsgBoxStyle.Exclamation, "Alert")
             Return Nothing
         End Try
     End Function
@@ -141,11 +143,7 @@ partial Public Class frmMain
 
     Private Sub MenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click
         Dim bmp As Bitmap = ClipboardImage()
-        If bmp Is Nothing Then
-            MsgBox("The clipboard holds no picture.", MsgBoxStyle.Exclamation, "Alert")
-        Else
-            OpenBitmap(bmp)
-        End If
+        If Not bmp Is Nothing Then OpenBitmap(bmp)
     End Sub
 
     Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
@@ -264,11 +262,7 @@ partial Public Class frmMain
 
     Private Sub MenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem35.Click, MenuItem86.Click
         Dim bmp As Bitmap = ClipboardImage()
-        If bmp Is Nothing Then
-            MsgBox("The clipboard holds no picture.", MsgBoxStyle.Exclamation, "Alert")
-        Else
-            ApplyEdit(bmp)
-        End If
+        If Not bmp Is Nothing Then ApplyEdit(bmp)
     End Sub
 
     Private Sub MenuItem37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem37.Click, Button2.Click
