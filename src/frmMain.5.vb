@@ -165,11 +165,15 @@ partial Public Class frmMain
 
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
         Dim frm As frmPaint = ActivePicture()
+        frm.PrintDocument1.PrintController = New StandardPrintController
         If frm.PrintDialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then frm.PrintDocument1.Print()
     End Sub
 
     Private Sub MenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem25.Click
-        ActivePicture().PrintPreviewDialog1.ShowDialog(Me)
+        Dim frm As frmPaint = ActivePicture()
+        frm.PrintDocument1.PrintController = New StandardPrintController
+        frm.PrintPreviewDialog1.PrintPreviewControl.InvalidatePreview()
+        frm.PrintPreviewDialog1.ShowDialog(Me)
     End Sub
 
     Private Sub MenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem28.Click

@@ -79,9 +79,9 @@ Public Class frmPaint
                     If picMain.Image.Width > Me.Width Or picMain.Image.Height > Me.Height Then
                         picMain.SizeMode = PictureBoxSizeMode.StretchImage
                         picMain.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Bottom
+                        Me.AutoScrollMinSize = New Drawing.Size(Me.Width, Me.Height)
                         picMain.Width = Me.Width
                         picMain.Height = Me.Height
-                        Me.AutoScrollMinSize = New Drawing.Size(Me.Width, Me.Height)
                     End If
                 Case Is = "Auto"
                     picMain.SizeMode = PictureBoxSizeMode.AutoSize

@@ -109,7 +109,7 @@ Public Class EditTests
         Using frm As frmMain = OpenedMain(Marked(3000, 2000))
             frm.MenuItem37.PerformClick()
             Assert.Equal(PictureBoxSizeMode.StretchImage, frm.ActivePicture().picMain.SizeMode)
-            Assert.True(frm.ActivePicture().picMain.Width < 3000)
+            Assert.Equal(frm.ActivePicture().Size, frm.ActivePicture().picMain.Size)
             frm.MenuItem38.PerformClick()
             Assert.Equal(New Size(3000, 2000), frm.ActivePicture().picMain.Size)
         End Using
