@@ -126,18 +126,26 @@ Partial Public Class frmMain
         Me.ToolBarButton24 = New System.Windows.Forms.ToolBarButton
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.Panel12 = New System.Windows.Forms.Panel
+        Me.Label1 = New System.Windows.Forms.Label
         Me.NumericUpDown6 = New System.Windows.Forms.NumericUpDown
+        Me.Label2 = New System.Windows.Forms.Label
         Me.NumericUpDown7 = New System.Windows.Forms.NumericUpDown
         Me.Button6 = New System.Windows.Forms.Button
         Me.Panel13 = New System.Windows.Forms.Panel
+        Me.Label4 = New System.Windows.Forms.Label
         Me.TextBox2 = New System.Windows.Forms.TextBox
+        Me.Label5 = New System.Windows.Forms.Label
         Me.TextBox6 = New System.Windows.Forms.TextBox
+        Me.Label6 = New System.Windows.Forms.Label
         Me.TextBox5 = New System.Windows.Forms.TextBox
+        Me.Label7 = New System.Windows.Forms.Label
         Me.TextBox7 = New System.Windows.Forms.TextBox
         Me.Button4 = New System.Windows.Forms.Button
         Me.Button5 = New System.Windows.Forms.Button
         Me.Panel10 = New System.Windows.Forms.Panel
+        Me.Label8 = New System.Windows.Forms.Label
         Me.NumericUpDown1 = New System.Windows.Forms.NumericUpDown
+        Me.Label9 = New System.Windows.Forms.Label
         Me.NumericUpDown2 = New System.Windows.Forms.NumericUpDown
         Me.CheckBox2 = New System.Windows.Forms.CheckBox
         Me.Button7 = New System.Windows.Forms.Button
@@ -146,23 +154,34 @@ Partial Public Class frmMain
         Me.TrackBar1 = New System.Windows.Forms.TrackBar
         Me.Button8 = New System.Windows.Forms.Button
         Me.Panel4 = New System.Windows.Forms.Panel
+        Me.Label10 = New System.Windows.Forms.Label
         Me.TextBox4 = New System.Windows.Forms.TextBox
+        Me.Label11 = New System.Windows.Forms.Label
         Me.ComboBox1 = New System.Windows.Forms.ComboBox
+        Me.Label12 = New System.Windows.Forms.Label
         Me.NumericUpDown3 = New System.Windows.Forms.NumericUpDown
+        Me.Label13 = New System.Windows.Forms.Label
         Me.NumericUpDown4 = New System.Windows.Forms.NumericUpDown
+        Me.Label14 = New System.Windows.Forms.Label
         Me.NumericUpDown5 = New System.Windows.Forms.NumericUpDown
         Me.Button9 = New System.Windows.Forms.Button
         Me.Panel9 = New System.Windows.Forms.Panel
         Me.CheckBox5 = New System.Windows.Forms.CheckBox
+        Me.Label20 = New System.Windows.Forms.Label
         Me.TextBox12 = New System.Windows.Forms.TextBox
         Me.Button10 = New System.Windows.Forms.Button
         Me.Button11 = New System.Windows.Forms.Button
         Me.Panel3 = New System.Windows.Forms.Panel
         Me.Label3 = New System.Windows.Forms.Label
+        Me.Label15 = New System.Windows.Forms.Label
         Me.TextBox13 = New System.Windows.Forms.TextBox
+        Me.Label16 = New System.Windows.Forms.Label
         Me.TextBox11 = New System.Windows.Forms.TextBox
+        Me.Label17 = New System.Windows.Forms.Label
         Me.TextBox8 = New System.Windows.Forms.TextBox
+        Me.Label18 = New System.Windows.Forms.Label
         Me.TextBox9 = New System.Windows.Forms.TextBox
+        Me.Label19 = New System.Windows.Forms.Label
         Me.TextBox10 = New System.Windows.Forms.TextBox
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
         Me.LinkLabel6 = New System.Windows.Forms.LinkLabel
@@ -421,14 +440,20 @@ Partial Public Class frmMain
         '
         'Panel12
         '
-        Me.Panel12.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button6, Me.NumericUpDown7, Me.NumericUpDown6})
+        Me.Panel12.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button6, Me.NumericUpDown7, Me.Label2, Me.NumericUpDown6, Me.Label1})
         Me.Panel12.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel12.Size = New System.Drawing.Size(200, 100)
         Me.Panel12.Visible = False
+        Me.Label1.AutoSize = True
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label1.Text = "Width"
         Me.NumericUpDown6.Dock = System.Windows.Forms.DockStyle.Top
         Me.NumericUpDown6.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
         Me.NumericUpDown6.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NumericUpDown6.Value = New Decimal(New Integer() {640, 0, 0, 0})
+        Me.Label2.AutoSize = True
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label2.Text = "Height"
         Me.NumericUpDown7.Dock = System.Windows.Forms.DockStyle.Top
         Me.NumericUpDown7.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
         Me.NumericUpDown7.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
@@ -438,13 +463,25 @@ Partial Public Class frmMain
         '
         'Panel13
         '
-        Me.Panel13.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button5, Me.Button4, Me.TextBox7, Me.TextBox5, Me.TextBox6, Me.TextBox2})
+        Me.Panel13.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button5, Me.Button4, Me.TextBox7, Me.Label7, Me.TextBox5, Me.Label6, Me.TextBox6, Me.Label5, Me.TextBox2, Me.Label4})
         Me.Panel13.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel13.Size = New System.Drawing.Size(200, 150)
+        Me.Panel13.Size = New System.Drawing.Size(200, 200)
         Me.Panel13.Visible = False
+        Me.Label4.AutoSize = True
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label4.Text = "X"
         Me.TextBox2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label5.AutoSize = True
+        Me.Label5.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label5.Text = "Y"
         Me.TextBox6.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label6.AutoSize = True
+        Me.Label6.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label6.Text = "Width"
         Me.TextBox5.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label7.AutoSize = True
+        Me.Label7.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label7.Text = "Height"
         Me.TextBox7.Dock = System.Windows.Forms.DockStyle.Top
         Me.Button4.Dock = System.Windows.Forms.DockStyle.Top
         Me.Button4.Text = "Crop"
@@ -453,14 +490,20 @@ Partial Public Class frmMain
         '
         'Panel10
         '
-        Me.Panel10.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button7, Me.CheckBox2, Me.NumericUpDown2, Me.NumericUpDown1})
+        Me.Panel10.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button7, Me.CheckBox2, Me.NumericUpDown2, Me.Label9, Me.NumericUpDown1, Me.Label8})
         Me.Panel10.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel10.Size = New System.Drawing.Size(200, 100)
+        Me.Panel10.Size = New System.Drawing.Size(200, 125)
         Me.Panel10.Visible = False
+        Me.Label8.AutoSize = True
+        Me.Label8.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label8.Text = "Width"
         Me.NumericUpDown1.Dock = System.Windows.Forms.DockStyle.Top
         Me.NumericUpDown1.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
         Me.NumericUpDown1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NumericUpDown1.Value = New Decimal(New Integer() {640, 0, 0, 0})
+        Me.Label9.AutoSize = True
+        Me.Label9.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label9.Text = "Height"
         Me.NumericUpDown2.Dock = System.Windows.Forms.DockStyle.Top
         Me.NumericUpDown2.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
         Me.NumericUpDown2.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
@@ -487,20 +530,35 @@ Partial Public Class frmMain
         '
         'Panel4
         '
-        Me.Panel4.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button9, Me.NumericUpDown5, Me.NumericUpDown4, Me.NumericUpDown3, Me.ComboBox1, Me.TextBox4})
+        Me.Panel4.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button9, Me.NumericUpDown5, Me.Label14, Me.NumericUpDown4, Me.Label13, Me.NumericUpDown3, Me.Label12, Me.ComboBox1, Me.Label11, Me.TextBox4, Me.Label10})
         Me.Panel4.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel4.Size = New System.Drawing.Size(200, 150)
+        Me.Panel4.Size = New System.Drawing.Size(200, 215)
         Me.Panel4.Visible = False
+        Me.Label10.AutoSize = True
+        Me.Label10.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label10.Text = "Text"
         Me.TextBox4.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label11.AutoSize = True
+        Me.Label11.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label11.Text = "Font"
         Me.ComboBox1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label12.AutoSize = True
+        Me.Label12.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label12.Text = "Size"
         Me.NumericUpDown3.Dock = System.Windows.Forms.DockStyle.Top
         Me.NumericUpDown3.Maximum = New Decimal(New Integer() {500, 0, 0, 0})
         Me.NumericUpDown3.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NumericUpDown3.Value = New Decimal(New Integer() {12, 0, 0, 0})
+        Me.Label13.AutoSize = True
+        Me.Label13.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label13.Text = "X"
         Me.NumericUpDown4.Dock = System.Windows.Forms.DockStyle.Top
         Me.NumericUpDown4.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
         Me.NumericUpDown4.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.NumericUpDown4.Value = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.Label14.AutoSize = True
+        Me.Label14.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label14.Text = "Y"
         Me.NumericUpDown5.Dock = System.Windows.Forms.DockStyle.Top
         Me.NumericUpDown5.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
         Me.NumericUpDown5.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -510,12 +568,15 @@ Partial Public Class frmMain
         '
         'Panel9
         '
-        Me.Panel9.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button11, Me.Button10, Me.TextBox12, Me.CheckBox5})
+        Me.Panel9.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button11, Me.Button10, Me.TextBox12, Me.Label20, Me.CheckBox5})
         Me.Panel9.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel9.Size = New System.Drawing.Size(200, 100)
+        Me.Panel9.Size = New System.Drawing.Size(200, 110)
         Me.Panel9.Visible = False
         Me.CheckBox5.Dock = System.Windows.Forms.DockStyle.Top
         Me.CheckBox5.Text = "Don't ask to save changes"
+        Me.Label20.AutoSize = True
+        Me.Label20.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label20.Text = "Favorites folder"
         Me.TextBox12.Dock = System.Windows.Forms.DockStyle.Top
         Me.Button10.Dock = System.Windows.Forms.DockStyle.Top
         Me.Button10.Text = "Browse..."
@@ -524,19 +585,34 @@ Partial Public Class frmMain
         '
         'Panel3
         '
-        Me.Panel3.Controls.AddRange(New System.Windows.Forms.Control() {Me.TextBox10, Me.TextBox9, Me.TextBox8, Me.TextBox11, Me.TextBox13, Me.Label3})
+        Me.Panel3.Controls.AddRange(New System.Windows.Forms.Control() {Me.TextBox10, Me.Label19, Me.TextBox9, Me.Label18, Me.TextBox8, Me.Label17, Me.TextBox11, Me.Label16, Me.TextBox13, Me.Label15, Me.Label3})
         Me.Panel3.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel3.Size = New System.Drawing.Size(200, 150)
+        Me.Panel3.Size = New System.Drawing.Size(200, 210)
         Me.Panel3.Visible = False
         Me.Label3.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label15.AutoSize = True
+        Me.Label15.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label15.Text = "Name"
         Me.TextBox13.Dock = System.Windows.Forms.DockStyle.Top
         Me.TextBox13.ReadOnly = True
+        Me.Label16.AutoSize = True
+        Me.Label16.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label16.Text = "Extension"
         Me.TextBox11.Dock = System.Windows.Forms.DockStyle.Top
         Me.TextBox11.ReadOnly = True
+        Me.Label17.AutoSize = True
+        Me.Label17.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label17.Text = "Width"
         Me.TextBox8.Dock = System.Windows.Forms.DockStyle.Top
         Me.TextBox8.ReadOnly = True
+        Me.Label18.AutoSize = True
+        Me.Label18.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label18.Text = "Height"
         Me.TextBox9.Dock = System.Windows.Forms.DockStyle.Top
         Me.TextBox9.ReadOnly = True
+        Me.Label19.AutoSize = True
+        Me.Label19.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label19.Text = "Folder"
         Me.TextBox10.Dock = System.Windows.Forms.DockStyle.Top
         Me.TextBox10.ReadOnly = True
         '
