@@ -219,6 +219,8 @@ partial Public Class frmMain
 
     Private Sub ShowChanged(ByVal Picture As Bitmap)
         ActivePicture().picMain.Image = Picture
+        OrigW = Picture.Width
+        OrigH = Picture.Height
         Me.TextBox8.Text = Picture.Width
         Me.TextBox9.Text = Picture.Height
         Me.Label30.Visible = True
@@ -350,13 +352,32 @@ partial Public Class frmMain
         ShowTool(Me.Panel11)
     End Sub
 
+    ' Each colour level times Factor, plus Offset levels, kept within 0..255 (libgdiplus wraps a
+    ' ColorMatrix result below 0 round); alpha stays.
+    Private Sub LevelEdit(ByVal Factor As Single, ByVal Offset As Single)
+        Dim bmp As New Bitmap(ActivePicture().picMain.Image)
+        Dim Data As BitmapData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), ImageLockMode.ReadWrite, PixelFormat.Format32bppArgb)
+        Dim Levels(Data.Stride * bmp.Height - 1) As Byte
+        Dim NewLevel(255) As Byte
+        For v As Integer = 0 To 255
+            NewLevel(v) = Max(0, Min(255, CInt(v * Factor + Offset)))
+        Next
+        Runtime.InteropServices.Marshal.Copy(Data.Scan0, Levels, 0, Levels.Length)
+        For i As Integer = 0 To Levels.Length - 1
+            If i Mod 4 <> 3 Then Levels(i) = NewLevel(Levels(i))
+        Next
+        Runtime.InteropServices.Marshal.Copy(Levels, 0, Data.Scan0, Levels.Length)
+        bmp.UnlockBits(Data)
+        ApplyEdit(bmp)
+    End Sub
+
     ' Brightness adds the amount in colour levels; contrast scales round the middle by amount percent.
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim Amount As Single = Me.TrackBar1.Value
         If Me.Label31.Text = "Contrast" Then
-            MatrixEdit(LevelMatrix((100 + Amount) / 100, -Amount / 200))
+            LevelEdit((100 + Amount) / 100, -Amount * 255 / 200)
         Else
-            MatrixEdit(LevelMatrix(1, Amount / 255))
+            LevelEdit(1, Amount)
         End If
     End Sub
 
@@ -378,6 +399,7 @@ partial Public Class frmMain
         ShowTool(Me.Panel13)
         ActivePicture().InitBounds()
         ActivePicture().MakeBounds(True)
+        ActivePicture().ShowBounds()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click

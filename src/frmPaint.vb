@@ -233,6 +233,12 @@ Public Class frmPaint
                 P4.Top = (P6.Top - P1.Top) / 2 + P1.Top
                 P8.Top = P4.Top
         End Select
+        ShowBounds()
+    End Sub
+    ''' <summary>
+    ''' Writes the handles' rectangle into the Crop panel's boxes.
+    ''' </summary>
+    Public Sub ShowBounds()
         ' TextBox2 must be written first, because TextBox5 is computed from it. With P1 at 0,
         ' width 8 and P3.Left 32, this gives 8 and 24.
         Mitera.TextBox2.Text = P1.Left + P1.Width

@@ -35,28 +35,45 @@ Public Class EditTests
             frm.Button8.PerformClick()
             AssertColor(Color.FromArgb(136, 136, 136), Shown(frm).GetPixel(1, 1), 2)
         End Using
+        ' Levels that would go below 0 stay at 0, in both modes.
+        Using frm As frmMain = OpenedMain(Filled(Color.FromArgb(60, 190, 60)))
+            frm.MenuItem55.PerformClick()
+            frm.TrackBar1.Value = -100
+            frm.Button8.PerformClick()
+            AssertColor(Color.FromArgb(0, 90, 0), Shown(frm).GetPixel(1, 1))
+            frm.MenuItem33.PerformClick()
+            frm.MenuItem56.PerformClick()
+            frm.TrackBar1.Value = 100
+            frm.Button8.PerformClick()
+            AssertColor(Color.FromArgb(0, 252, 0), Shown(frm).GetPixel(1, 1), 1)
+        End Using
     End Sub
 
     <Fact> Public Sub ResizeKeepsProportionsWhenAsked()
-        Using frm As frmMain = OpenedMain(Marked(40, 20))
+        Using frm As frmMain = OpenedMain(Marked(1000, 500))
+            frm.MenuItem37.PerformClick()
             frm.MenuItem40.PerformClick()
-            Assert.Equal({40D, 20D}, {frm.NumericUpDown1.Value, frm.NumericUpDown2.Value})
-            frm.NumericUpDown1.Value = 80
-            frm.NumericUpDown2.Value = 60
+            Assert.Equal({1000D, 500D}, {frm.NumericUpDown1.Value, frm.NumericUpDown2.Value})
+            frm.NumericUpDown1.Value = 800
+            frm.NumericUpDown2.Value = 600
             frm.Button7.PerformClick()
-            Assert.Equal(New Size(80, 60), Shown(frm).Size)
+            Assert.Equal(New Size(800, 600), Shown(frm).Size)
+            frm.MenuItem40.PerformClick()
+            Assert.Equal({800D, 600D}, {frm.NumericUpDown1.Value, frm.NumericUpDown2.Value})
             frm.CheckBox2.Checked = True
-            frm.NumericUpDown1.Value = 40
-            Assert.Equal(30D, frm.NumericUpDown2.Value)
+            frm.NumericUpDown1.Value = 400
+            Assert.Equal(300D, frm.NumericUpDown2.Value)
         End Using
     End Sub
 
     <Fact> Public Sub CropTakesTheRegionAndCancelLeavesThePicture()
         Dim bmp As Bitmap = Marked(100, 100)
         bmp.SetPixel(10, 20, Color.Blue)
+        Dim Boxes = Function(frm As frmMain) {frm.TextBox2.Text, frm.TextBox6.Text, frm.TextBox5.Text, frm.TextBox7.Text}
         Using frm As frmMain = OpenedMain(bmp)
             frm.MenuItem80.PerformClick()
             Assert.True(frm.Panel13.Visible And frm.ActivePicture().P1.Visible)
+            Assert.Equal({"8", "8", "24", "24"}, Boxes(frm))
             frm.Button5.PerformClick()
             Assert.False(frm.Panel13.Visible Or frm.ActivePicture().P1.Visible)
             Assert.Equal(New Size(100, 100), Shown(frm).Size)
@@ -66,6 +83,10 @@ Public Class EditTests
             Assert.Equal(New Size(50, 30), Shown(frm).Size)
             AssertColor(Color.Blue, Shown(frm).GetPixel(0, 0))
             Assert.False(frm.ActivePicture().P1.Visible)
+            frm.MenuItem80.PerformClick()
+            Assert.Equal({"8", "8", "24", "24"}, Boxes(frm))
+            frm.Button4.PerformClick()
+            Assert.Equal(New Size(24, 24), Shown(frm).Size)
         End Using
     End Sub
 
