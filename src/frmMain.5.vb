@@ -125,6 +125,7 @@ partial Public Class frmMain
         Next
         Me.Panel1.Visible = True
         Me.MenuItem75.Checked = True
+        Me.Panel1.ScrollControlIntoView(Tool)
     End Sub
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
@@ -465,6 +466,7 @@ partial Public Class frmMain
 
     Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
         Me.dlgOpen.InitialDirectory = FavoriteImagesLocation
+        Me.dlgOpen.FileName = ""
         Me.MenuItem17.PerformClick()
     End Sub
 
@@ -475,10 +477,15 @@ partial Public Class frmMain
     Private Sub MenuItem81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem81.Click
         If Me.Label3.Tag = "" Then
             MsgBox("Save the picture first.", MsgBoxStyle.Exclamation, "Alert")
-        Else
+        ElseIf IO.Path.GetFullPath(Me.Label3.Tag) <> IO.Path.GetFullPath(FavoriteImagesLocation) Then
             IO.File.Copy(Me.Label3.Tag & Me.Label3.Text, FavoriteImagesLocation & Me.Label3.Text, True)
             Me.MenuItem71.PerformClick()
         End If
+    End Sub
+
+    ' A right-click selects the entry under the mouse, so the menu acts on it.
+    Private Sub TreeView1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TreeView1.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Right Then Me.TreeView1.SelectedNode = Me.TreeView1.GetNodeAt(e.X, e.Y)
     End Sub
 
     Private Sub MenuItem66_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem66.Click

@@ -22,15 +22,40 @@ Public Class FavoritesTests
             Assert.Equal({"b.png"}, frm.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
             frm.MenuItem81.PerformClick()
             Assert.Equal({"b.png", "pic.png"}, frm.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
-            frm.TreeView1.SelectedNode = frm.TreeView1.Nodes(0)
+            ' One entry selected, a right-click on another: the menu acts on the one under the mouse.
+            frm.TreeView1.SelectedNode = frm.TreeView1.Nodes(1)
+            Dim At As Rectangle = frm.TreeView1.Nodes(0).Bounds
+            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.TreeView1, {New MouseEventArgs(MouseButtons.Right, 1, At.X + 2, At.Y + 2, 0)})
             frm.MenuItem66.PerformClick()
             Assert.Equal(Folder & "b.png", frm.Label3.Tag & frm.Label3.Text)
             Assert.Equal(New Size(10, 10), Shown(frm).Size)
+            ' Adding a favorite to the favorites copies nothing onto itself.
+            frm.MenuItem81.PerformClick()
+            Assert.Equal(New Size(10, 10), Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Folder & "b.png"))).Size)
         End Using
         Using frm As frmMain = StartMain()
             Assert.Equal(Folder, frm.FavoriteImagesLocation)
             Assert.Equal(2, frm.TreeView1.Nodes.Count)
             SetOptions(frm, Original, False)
+        End Using
+    End Sub
+
+    <Fact> Public Sub OpenFavoriteStartsInTheFavoritesFolder()
+        Using frm As frmMain = StartMain()
+            frm.dlgOpen.FileName = NewFolder() & "last.png"
+            Dim StartName As String = Nothing
+            ' Closes the file dialog once it is up, noting the name it started with.
+            Dim Closer As New Timer With {.Interval = 200}
+            AddHandler Closer.Tick, Sub()
+                                        For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                            StartName = frm.dlgOpen.FileName
+                                            Dialog.Close()
+                                        Next
+                                    End Sub
+            Closer.Start()
+            frm.MenuItem31.PerformClick()
+            Closer.Stop()
+            Assert.Equal({"", frm.FavoriteImagesLocation}, {StartName, frm.dlgOpen.InitialDirectory})
         End Using
     End Sub
 
