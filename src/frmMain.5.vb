@@ -596,12 +596,16 @@ partial Public Class frmMain
             ' InputBox returns an empty string on Cancel as well as on an empty entry, and both
             ' skip the copy.
             If s <> "" Then
-                ' File.Copy without an overwrite flag throws IOException when the target already
-                ' exists, and nothing here catches it. FavoriteImagesLocation is joined by plain
-                ' concatenation, so it must end with a path separator. The source extension is
-                ' kept, e.g. "sky" plus ".png" gives "sky.png".
-                IO.File.Copy(Me.OpenFileDialog1.FileName, FavoriteImagesLocation & s & IO.Path.GetExtension(Me.OpenFileDialog1.FileName))
-                Me.MenuItem71.PerformClick()
+                ' File.Copy without an overwrite flag fails when the target already exists, as
+                ' does a name the folder cannot hold; the failure is shown and nothing is copied.
+                ' FavoriteImagesLocation is joined by plain concatenation, so it must end with a
+                ' path separator. The source extension is kept, e.g. "sky" plus ".png" gives "sky.png".
+                Try
+                    IO.File.Copy(Me.OpenFileDialog1.FileName, FavoriteImagesLocation & s & IO.Path.GetExtension(Me.OpenFileDialog1.FileName))
+                    Me.MenuItem71.PerformClick()
+                Catch ex As Exception
+                    MsgBox("Could not copy the image: " & ex.Message, MsgBoxStyle.Critical, "Error")
+                End Try
             End If
         End If
     End Sub

@@ -40,6 +40,36 @@ Public Class FavoritesTests
         End Using
     End Sub
 
+    <Fact> Public Sub AddImageCopiesIntoFavoritesAndSaysWhenTheNameIsTaken()
+        Dim Source As String = NewFolder() & "sky.png"
+        Marked(12, 8).Save(Source)
+        Dim Folder As String = NewFolder()
+        Dim Boxes As New List(Of String)
+        ' Takes each dialog's default as the user's answer: the chosen file, then the name box's
+        ' suggestion, then OK on any message.
+        Dim Answer As New Timer With {.Interval = 200}
+        AddHandler Answer.Tick, Sub()
+                                    For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                        Boxes.Add(Dialog.Text)
+                                        Dialog.AcceptButton.PerformClick()
+                                    Next
+                                End Sub
+        Using frm As frmMain = StartMain()
+            Dim Original As String = frm.FavoriteImagesLocation
+            SetOptions(frm, Folder, False)
+            Answer.Start()
+            For Each Time As Integer In {1, 2}
+                frm.OpenFileDialog1.FileName = Source
+                ClickLink(frm.LinkLabel1)
+            Next
+            Answer.Stop()
+            SetOptions(frm, Original, False)
+            Assert.Equal({"sky.png"}, frm.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        End Using
+        Assert.Equal("Error", Boxes.Last())
+        Assert.Equal(IO.File.ReadAllBytes(Source), IO.File.ReadAllBytes(Folder & "sky.png"))
+    End Sub
+
     <Fact> Public Sub OpenFavoriteStartsInTheFavoritesFolder()
         Using frm As frmMain = StartMain()
             frm.dlgOpen.FileName = NewFolder() & "last.png"
