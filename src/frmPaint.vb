@@ -304,6 +304,7 @@ Public Class frmPaint
                     e.Cancel = False
             End Select
         End If
+        regapp.Close()
     End Sub
 
     Private Sub frmPaint_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed

@@ -87,6 +87,7 @@ hala:
         ' Source and destination are the same size, so pixels are copied without scaling; x=10,
         ' y=20, width=50, height=30 copies columns 10–59 and rows 20–49.
         g.DrawImage(Source, rect, x, y, width, height, GraphicsUnit.Pixel)
+        g.Dispose()
         Return bmp
     End Function
 End Module
