@@ -63,8 +63,8 @@ Public Class FavoritesTests
                 ClickLink(frm.LinkLabel1)
             Next
             Answer.Stop()
-            SetOptions(frm, Original, False)
             Assert.Equal({"sky.png"}, frm.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+            SetOptions(frm, Original, False)
         End Using
         Assert.Equal("Error", Boxes.Last())
         Assert.Equal(IO.File.ReadAllBytes(Source), IO.File.ReadAllBytes(Folder & "sky.png"))
