@@ -5,7 +5,7 @@ Module modFunctions
         Dim Msg As MsgBoxResult
 ' Retry jumps back here and repeats the load, so the box keeps returning until a load succeeds or
 ' the user picks Cancel.
-hala:
+TryLoad:
         Try
             ' StartupPath has no trailing backslash, so path must start with one, e.g.
             ' "\Images\bg.png".
@@ -13,7 +13,7 @@ hala:
         Catch
             Msg = MsgBox("Could not find image folder.", MsgBoxStyle.RetryCancel Or MsgBoxStyle.Exclamation, "Error during image load")
             If Msg = MsgBoxResult.Retry Then
-                GoTo hala
+                GoTo TryLoad
             End If
         End Try
     End Sub
