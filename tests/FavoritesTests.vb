@@ -47,13 +47,10 @@ Public Class FavoritesTests
         Dim Boxes As New List(Of String)
         ' Takes each dialog's default as the user's answer: the chosen file, then the name box's
         ' suggestion, then OK on any message.
-        Dim Answer As New Timer With {.Interval = 200}
-        AddHandler Answer.Tick, Sub()
-                                    For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                        Boxes.Add(Dialog.Text)
-                                        Dialog.AcceptButton.PerformClick()
-                                    Next
-                                End Sub
+        Dim Answer As Timer = DialogTimer(Sub(Dialog)
+                                              Boxes.Add(Dialog.Text)
+                                              Dialog.AcceptButton.PerformClick()
+                                          End Sub)
         Using frm As frmMain = StartMain()
             Dim Original As String = frm.FavoriteImagesLocation
             SetOptions(frm, Folder, False)
@@ -75,13 +72,10 @@ Public Class FavoritesTests
             frm.dlgOpen.FileName = NewFolder() & "last.png"
             Dim StartName As String = Nothing
             ' Closes the file dialog once it is up, noting the name it started with.
-            Dim Closer As New Timer With {.Interval = 200}
-            AddHandler Closer.Tick, Sub()
-                                        For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                            StartName = frm.dlgOpen.FileName
-                                            Dialog.Close()
-                                        Next
-                                    End Sub
+            Dim Closer As Timer = DialogTimer(Sub(Dialog)
+                                                  StartName = frm.dlgOpen.FileName
+                                                  Dialog.Close()
+                                              End Sub)
             Closer.Start()
             frm.MenuItem31.PerformClick()
             Closer.Stop()

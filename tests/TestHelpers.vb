@@ -12,6 +12,17 @@ Module TestHelpers
     Sub ClickLink(ByVal Link As LinkLabel)
         Link.GetType().GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Link, New Object() {New LinkLabelLinkClickedEventArgs(Link.Links(0))})
     End Sub
+
+    ' A timer that, once started, hands each open modal dialog to Answer, as a user answers it.
+    Function DialogTimer(ByVal Answer As Action(Of Form)) As Timer
+        Dim Ticker As New Timer With {.Interval = 200}
+        AddHandler Ticker.Tick, Sub()
+                                    For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                        Answer(Dialog)
+                                    Next
+                                End Sub
+        Return Ticker
+    End Function
 End Module
 
 Module PictureHelpers
